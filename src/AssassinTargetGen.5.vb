@@ -21,7 +21,7 @@ Partial Public Class AssassinTargetGen
     Public Function splic(ByRef stuff() As String, ByVal min As Integer, ByVal max As Integer, ByVal seed As Integer) As String
         Dim str As String = ""
         Dim rng As New Random(seed)
-        Dim numItems As Integer = (rng.Next(min, max + 1))
+        Dim numItems As Integer = (rng.Next(min, max + 1) - 1)
         For i As Integer = 0 To numItems
 
             Dim r As Integer = rng.Next(0, stuff.Length)

@@ -70,7 +70,7 @@ Partial Public Class AssassinTargetGen
             If base = False Then
                 sb = sb + ", " + pers(rand.Next(0, pers.Length))
             Else
-                sb = sb + "a " + pers(rand.Next(0, pers.Length))
+                sb = sb + makeGrammar(pers(rand.Next(0, pers.Length)))
             End If
 
             base = False
@@ -137,7 +137,7 @@ Partial Public Class AssassinTargetGen
                 Case "motive"
                     ' The helper gets its own seed drawn from rand, so its output is also fixed by
                     ' the outer seed.
-                    sb = sb + motive(gx, rand.Next)
+                    sb = sb + ucfirst(heshe(gx)) + " is" + motive(gx, rand.Next)
                 Case "family"
                     sb = sb + family(gx, rand.Next)
                 Case "likes"
