@@ -284,9 +284,10 @@ Partial Public Class AssassinTargetGen
     End Sub
 
     Private Sub copyBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles copyBtn.Click
-        ' Clipboard.SetText throws when the text is empty, so this raises if contentBox has
-        ' nothing in it.
-        Clipboard.SetText(contentBox.Text)
+        ' Clipboard.SetText throws when the text is empty, so nothing is copied before a Generate.
+        If contentBox.Text <> "" Then
+            Clipboard.SetText(contentBox.Text)
+        End If
     End Sub
 
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click

@@ -24,6 +24,16 @@ Public Class SheetTests
     End Sub
 
     <Fact>
+    Public Sub CopyBeforeAnyGenerateKeepsTheClipboard()
+        Clipboard.SetText("kept")
+        Using blank As New Global.AssassinTargetGen.AssassinTargetGen()
+            blank.Show()
+            CType(blank.Controls("copyBtn"), Button).PerformClick()
+        End Using
+        Assert.Equal("kept", Clipboard.GetText())
+    End Sub
+
+    <Fact>
     Public Sub SaveWritesTheSheetAsRtfToTheChosenName()
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() + ".rtf")
         Dim asked As Boolean = False
