@@ -2,11 +2,11 @@ Partial Public Class AssassinTargetGen
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' gx picks the pronoun set, 0 for female and 1 for male, and must be 0 or 1. Every draw comes
-    ''' from one Random(seed), and helper calls are seeded from it, so the same seed and gx always
-    ''' rebuild the same text.
+    ''' gender picks the pronoun set, 0 for female and 1 for male, and must be 0 or 1. Every draw
+    ''' comes from one Random(seed), and helper calls are seeded from it, so the same seed and gender
+    ''' always rebuild the same text.
     ''' </summary>
-    Private Function target(ByVal gx As Integer, ByVal seed As Integer) As String
+    Private Function target(ByVal gender As Integer, ByVal seed As Integer) As String
         Dim sb As String = ""
         Dim rand As New Random(seed)
 
@@ -15,7 +15,7 @@ Partial Public Class AssassinTargetGen
         ' Repeats weight the draw: "tall" is 3 of 7 and "short" 2 of 7.
         Dim heights() As String = {"tall", "short", "tall", "very tall", "very short", "tall", "short"}
         Dim body() As String = {"lanky", "willowy", "squat", "solidly-built", "muscular", "thin", "stocky", "broad-shouldered", "pudgy", "wiry"}
-        Dim tch() As String = {"a kind smile", "a striking scar", "an obvious birthmark", "freckles", "a number of scars", "an interesting tattoo", "numerous tattoos", "a cheerful smile", "a sardonic smile", "a jagged scar", "a missing tooth", "pierced ears", "a pierced nose", "a pierced lip", "an interesting piercing", "several piercings", "an honest face", "a shifty expression", "a small tic", "a small tattoo", "a small scar", "glasses", "large ears", "laugh lines", "haunted features", "angular features", "dimples", "an easy smile", "a shy smile", "open features", "closed features"}
+        Dim traits() As String = {"a kind smile", "a striking scar", "an obvious birthmark", "freckles", "a number of scars", "an interesting tattoo", "numerous tattoos", "a cheerful smile", "a sardonic smile", "a jagged scar", "a missing tooth", "pierced ears", "a pierced nose", "a pierced lip", "an interesting piercing", "several piercings", "an honest face", "a shifty expression", "a small tic", "a small tattoo", "a small scar", "glasses", "large ears", "laugh lines", "haunted features", "angular features", "dimples", "an easy smile", "a shy smile", "open features", "closed features"}
         Dim skin() As String = {"pale skin", "tanned skin", "dark skin", "ebony skin", "brown skin", "golden skin", "golden-brown skin", "pasty skin", "tanned skin", "tanned skin", "dark skin", "ivory skin", "ruddy skin", "fair skin", "ashen skin", "sallow skin", "dusky skin", "bronzed skin"}
         Dim hair() As String = {"brown hair", "auburn hair", "red hair", "red-blond hair", "blond hair", "strawberry blond hair", "golden hair", "bronze hair", "copper hair", "silver hair", "white hair", "black hair", "jet black hair", "platinum blond hair", "dark brown hair", "light brown hair", "medium brown hair", "dark blond hair", "dirty blond hair", "dark red hair", "fiery red hair", "brown-black hair", "grey hair"}
         Dim eyes() As String = {"brown eyes", "green eyes", "brown eyes", "green eyes", "hazel eyes", "blue eyes", "grey eyes", "blue-grey eyes", "blue-green eyes", "grey-green eyes", "light green eyes", "pale green eyes", "bright green eyes", "dark green eyes", "sea green eyes", "forest green eyes", "light brown eyes", "dark brown eyes", "coffee brown eyes", "chocolate brown eyes", "soft brown eyes", "sharp green eyes", "sharp blue eyes", "bright blue eyes", "piercing blue eyes", "pale blue eyes", "light blue eyes", "dark blue eyes", "deep blue eyes", "soft blue eyes", "moss green eyes", "sky blue eyes", "pale grey eyes", "dark gray eyes", "dark hazel eyes", "bright hazel eyes", "sharp hazel eyes", "mismatched eyes", "violet eyes", "golden eyes", "silver eyes", "almost black eyes", "charcoal grey eyes", "amber-colored eyes", "yellow eyes", "bronze eyes", "copper-colored eyes"}
@@ -23,28 +23,28 @@ Partial Public Class AssassinTargetGen
         ' The merge order fixes the index ranges used below: features 0-30, hair 31-53, skin
         ' 54-71, eyes 72-118. Reordering or resizing any of these arrays shifts what the fixed
         ' bounds select.
-        tch = array_merge(tch, hair)
-        tch = array_merge(tch, skin)
-        tch = array_merge(tch, eyes)
+        traits = array_merge(traits, hair)
+        traits = array_merge(traits, skin)
+        traits = array_merge(traits, eyes)
 
         ' Stays True until an adjective has been written, which decides between ", " and the
         ' opening article.
-        Dim base As Boolean = True
+        Dim noAdjective As Boolean = True
 
         Dim targets() As String = {"druid", "thief", "moneylender", "bard", "sorceror", "witch", "wizard", "hunter", "singer", "general", "bandit", "knight", "squire", "tailor", "seer", "mage", "noble", "servant", "slave", "assassin", "priest", "cleric", "rogue", "archer", "swordsman", "barbarian", "farmer", "shepherd", "alchemist", "soldier", "mercenary", "pirate", "sailor", "apprentice", "carpenter", "blacksmith", "merchant", "beggar", "athlete", "minstrel", "jester", "gambler", "scout", "wanderer", "cook", "acrobat", "inventor", "judge", "poet", "artist", "sculptor", "warrior", "courtesan", "butcher", "baker", "teacher", "innkeeper", "stablehand", "advocate", "guide", "physician", "apothecary", "herbalist", "miller", "carter", "messenger", "actor", "guard", "trader", "jeweler", "smuggler", "crafter", "politician", "falconer", "astrologer", "psychic", "ranger"}
-        Dim opposites() As String = {"likes", "dislikes", "hobby", "sin", "stat", "motive", "family"}
-        ' Seven flags, indexed 0 to 6, one for each entry in opposites.
-        Dim isOpposite(6) As Boolean
-        Dim charachtarstics() As String = {"charismatic", "strong", "brave", "agile", "tough", "smart", "wise", "fast", "stubborn", "competent", "shy", "confident", "friendly", "graceful", "honest", "trusting", "funny", "creative", "reliable"}
+        Dim categories() As String = {"likes", "dislikes", "hobby", "sin", "stat", "motive", "family"}
+        ' Seven flags, indexed 0 to 6, one for each entry in categories.
+        Dim categoryUsed(6) As Boolean
+        Dim characteristics() As String = {"charismatic", "strong", "brave", "agile", "tough", "smart", "wise", "fast", "stubborn", "competent", "shy", "confident", "friendly", "graceful", "honest", "trusting", "funny", "creative", "reliable"}
         Dim sins() As String = {"lust", "wrath", "avarice", "vanity", "sloth", "envy", "gluttony"}
-        Dim quotes() As String = {"dudes/damsels in distress", "cute and fuzzy things", "runaways and orphans", "shiny stuff", "the adoration of the masses", "wild animals of any sort", "large cities", "get rich quick schemes", "irony", "obscure trivia", "expensive but uneccessary things", "creepy crawly things", "the 'bad boy/girl' look", "total innocence", "challenges", "flattery", "any sort of aristocracy", "tortured pasts", "gratuitous violence", "sappy romantic things", "lost causes", "foriegn customs/accents", "happy endings", "members of the opposite sex", "members of the same sex", "strict regulations", "the status quo", "complete honesty", "foolish bravery", "fancy parties", "rainy days", "friendly strangers", "blind faith", "mysticism", "gambling", "winter", "stoicism", "excessive alcohol", "elaborate schemes", "strict codes of honor", "romanticized outlaws", "spicy food", "mysteries", "summer", "autumn", "spring"}
+        Dim tastes() As String = {"dudes/damsels in distress", "cute and fuzzy things", "runaways and orphans", "shiny stuff", "the adoration of the masses", "wild animals of any sort", "large cities", "get rich quick schemes", "irony", "obscure trivia", "expensive but uneccessary things", "creepy crawly things", "the 'bad boy/girl' look", "total innocence", "challenges", "flattery", "any sort of aristocracy", "tortured pasts", "gratuitous violence", "sappy romantic things", "lost causes", "foriegn customs/accents", "happy endings", "members of the opposite sex", "members of the same sex", "strict regulations", "the status quo", "complete honesty", "foolish bravery", "fancy parties", "rainy days", "friendly strangers", "blind faith", "mysticism", "gambling", "winter", "stoicism", "excessive alcohol", "elaborate schemes", "strict codes of honor", "romanticized outlaws", "spicy food", "mysteries", "summer", "autumn", "spring"}
         Dim hobbies() As String = {"going to the theatre", "sewing", "knitting", "cooking", "stargazing", "collecting trivia", "whittling", "playing an instrument", "singing", "dancing", "painting", "writing poetry", "writing", "drawing", "sculpting", "sailing", "hiking", "exploring", "teaching", "collecting gossip", "reading", "studying languages", "studying botany", "gardening", "following politics", "collecting oddities", "studying geography", "solving puzzles", "collecting stories", "ghost-hunting", "traveling", "studying philosophy", "gaming", "experimenting with chemicals", "experimenting with pyrotechnics", "landscaping", "eavesdropping", "fighting", "brawling", "dueling"}
         Dim mentioned As Integer
         Dim heshe() As String = {"she", "he"}
         Dim hisher() As String = {"her", "his"}
 
         'Generates a random target based on the seed integer
-        Dim gen As String = targets(rand.Next(0, targets.Length))
+        Dim role As String = targets(rand.Next(0, targets.Length))
 
         'What follows is a fairly contrived sentence.
         'I find the answer to a lot of my own questions is "pretend
@@ -53,63 +53,63 @@ Partial Public Class AssassinTargetGen
         If rand.Next(0, 2) = 1
             sb = sb + "a "
             sb = sb + heights(rand.Next(0, heights.Length))
-            base = False
+            noAdjective = False
         End If
 
         If rand.Next(0, 2) = 1
-            If base = False Then
+            If noAdjective = False Then
                 sb = sb + ", "
             Else
                 sb = sb + "a "
             End If
             sb = sb + body(rand.Next(0, body.Length))
-            base = False
+            noAdjective = False
         End If
 
         If rand.Next(0, 2) = 1
-            If base = False Then
+            If noAdjective = False Then
                 sb = sb + ", " + pers(rand.Next(0, pers.Length))
             Else
                 sb = sb + makeGrammar(pers(rand.Next(0, pers.Length)))
             End If
 
-            base = False
+            noAdjective = False
         End If
 
         ' With no adjective, the article goes straight before the role, for example "an
         ' alchemist". Only lowercase vowels count.
-        If base = True
+        If noAdjective = True
             sb = sb + "a"
 
-            If "aeiou".Contains(gen(0))
+            If "aeiou".Contains(role(0))
                 sb = sb + "n"
             End If
 
         End If
 
-        sb = sb + " " + gen
+        sb = sb + " " + role
 
-        ' Despite the name, this can be any feature, hair, skin or eye entry.
-        Dim eye1 As String = tch(rand.Next(0, tch.Length))
+        ' This can be any feature, hair, skin or eye entry.
+        Dim trait As String = traits(rand.Next(0, traits.Length))
 
-        sb = sb + " with " + eye1
+        sb = sb + " with " + trait
 
         If rand.Next(0, 3) = 1
             sb = sb + " and "
 
             ' The checks run eyes, hair, skin, then plain feature, so the second trait is a
             ' different kind from the first.
-            If eye1.Contains("eyes")
+            If trait.Contains("eyes")
                 ' Entries 0 to 70 of the merged list are the 31 features, the 23 hair colours and
                 ' the first 17 of the 18 skin tones, so an eye colour is never drawn a second
                 ' time.
-                sb = sb + tch(rand.Next(0, 71))
-            ElseIf eye1.Contains("hair")
+                sb = sb + traits(rand.Next(0, 71))
+            ElseIf trait.Contains("hair")
                 sb = sb + eyes(rand.Next(0, eyes.Length))
-            ElseIf eye1.Contains("skin")
+            ElseIf trait.Contains("skin")
                 ' Entries 0 to 28 fall inside the 31 features at the front of the merged list, so
                 ' hair, skin and eye entries are never drawn here.
-                sb = sb + tch(rand.Next(0, 29))
+                sb = sb + traits(rand.Next(0, 29))
             Else
                 sb = sb + hair(rand.Next(0, hair.Length))
             End If
@@ -123,27 +123,27 @@ Partial Public Class AssassinTargetGen
         Dim c As Integer = rand.Next(1, 3) + rand.Next(1, 4)
 
         For x As Integer = 0 To c
-            mentioned = rand.Next(0, opposites.Length)
+            mentioned = rand.Next(0, categories.Length)
 
             'Why in the love of christ I gotta do this a second time?
-            While isOpposite(mentioned) = True
-                mentioned = rand.Next(0, opposites.Length)
+            While categoryUsed(mentioned) = True
+                mentioned = rand.Next(0, categories.Length)
             End While
 
             ' Marking the category keeps each kind of sentence to at most one per description.
-            isOpposite(mentioned) = True
+            categoryUsed(mentioned) = True
 
-            Select Case opposites(mentioned)
+            Select Case categories(mentioned)
                 Case "motive"
                     ' The helper gets its own seed drawn from rand, so its output is also fixed by
                     ' the outer seed.
-                    sb = sb + ucfirst(heshe(gx)) + " is" + motive(gx, rand.Next)
+                    sb = sb + ucfirst(heshe(gender)) + " is" + motive(gender, rand.Next)
                 Case "family"
-                    sb = sb + family(gx, rand.Next)
+                    sb = sb + family(gender, rand.Next)
                 Case "likes"
-                    sb = sb + ucfirst(heshe(gx))
+                    sb = sb + ucfirst(heshe(gender))
 
-                    Select Case rand.next(0, 3)
+                    Select Case rand.Next(0, 3)
                         Case 0 'likes
                             sb = sb + " likes "
                         Case 1 'is a sucker for
@@ -152,12 +152,12 @@ Partial Public Class AssassinTargetGen
                             sb = sb + " loves "
                     End Select
 
-                    ' Joins one to three entries of quotes, seeded from rand.
-                    sb = sb + splic(quotes, 1, 3, rand.Next) + ". "
+                    ' Joins one to three entries of tastes, seeded from rand.
+                    sb = sb + splic(tastes, 1, 3, rand.Next) + ". "
                 Case "dislikes"
-                    sb = sb + ucfirst(heshe(gx))
+                    sb = sb + ucfirst(heshe(gender))
 
-                    Select Case rand.next(0, 3)
+                    Select Case rand.Next(0, 3)
                         Case 0 'dislikes
                             sb = sb + " dislikes "
                         Case 1 'is annoyed by
@@ -166,21 +166,21 @@ Partial Public Class AssassinTargetGen
                             sb = sb + " hates "
                     End Select
 
-                    sb = sb + splic(quotes, 1, 3, rand.Next) + ". "
+                    sb = sb + splic(tastes, 1, 3, rand.Next) + ". "
                 Case "sin"
 
-                    sb = sb + ucfirst(hisher(gx)) + " favourite sin is "
+                    sb = sb + ucfirst(hisher(gender)) + " favourite sin is "
 
                     sb = sb + sins(rand.Next(0, sins.Length)) + ". "
                 Case "hobby"
-                    sb = sb + "One of " + hisher(gx) + " hobbies is "
+                    sb = sb + "One of " + hisher(gender) + " hobbies is "
 
                     sb = sb + hobbies(rand.Next(0, hobbies.Length)) + ". "
                 Case "stat"
-                    sb = sb + ucfirst(heshe(gx)) + " is "
+                    sb = sb + ucfirst(heshe(gender)) + " is "
 
-                    Dim stat As Integer = rand.Next(0, charachtarstics.Length)
-                    sb = sb + charachtarstics(stat) + " and "
+                    Dim stat As Integer = rand.Next(0, characteristics.Length)
+                    sb = sb + characteristics(stat) + " and "
 
                     If rand.Next(0, 2) = 1
                         sb = sb + " not "
@@ -190,10 +190,10 @@ Partial Public Class AssassinTargetGen
                     ' Redraws until the second trait differs from the first. With 19 entries this
                     ' ends quickly.
                     Do
-                        stat2 = rand.Next(0, charachtarstics.Length)
+                        stat2 = rand.Next(0, characteristics.Length)
                     Loop While stat = stat2
 
-                    sb = sb + "very " + charachtarstics(stat2) + ". "
+                    sb = sb + "very " + characteristics(stat2) + ". "
             End Select
         Next
 
