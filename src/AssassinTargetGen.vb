@@ -209,14 +209,12 @@ Partial Public Class AssassinTargetGen
         Dim targets() As String = {"druid", "thief", "moneylender", "bard", "sorceror", "witch", "wizard", "hunter", "singer", "general", "bandit", "knight", "squire", "tailor", "seer", "mage", "noble", "servant", "slave", "assassin", "priest", "cleric", "rogue", "archer", "swordsman", "barbarian", "farmer", "shepherd", "alchemist", "soldier", "mercenary", "pirate", "sailor", "apprentice", "carpenter", "blacksmith", "merchant", "beggar", "athlete", "minstrel", "jester", "gambler", "scout", "wanderer", "cook", "acrobat", "inventor", "judge", "poet", "artist", "sculptor", "warrior", "courtesan", "butcher", "baker", "teacher", "innkeeper", "stablehand", "advocate", "guide", "physician", "apothecary", "herbalist", "miller", "carter", "messenger", "actor", "guard", "trader", "jeweler", "smuggler", "crafter", "politician", "falconer", "astrologer", "psychic", "ranger"}
         ' Sister, brother and cousin appear twice, which doubles their odds.
         Dim families() As String = {"mother", "father", "former lover", "sister", "brother", "cousin", "sister", "brother", "cousin", "uncle", "aunt", "nephew", "niece", "grandmother", "grandfather", "great-grandmother", "great-grandfather"}
-        Dim nuclear() As String = {"former lover", "sister", "brother", "cousin", "sister", "brother", "cousin", "uncle", "aunt", "nephew", "niece", "grandmother", "grandfather", "great-grandmother", "great-grandfather"}
         ' Each entry starts with " " or "n", so prefixing "a" gives the right article: "a" + "n
         ' infamous" is "an infamous".
         Dim status() As String = {" famous", "n infamous", " disreputable", " failed", " successful", " moderately successful", " dedicated", " very popular", " very unpopular", "n accomplished", " well-known", " mediocre", " well-liked", " generally disliked", " beloved", " hated", " popular", "n unpopular", " gifted", "n experienced", " competent", "n incompetent", "n expert", " talented", " feared", " skillful", " terrible", "n adept", "n inept", " bungling", "n admired", " reviled"}
         ' "is" fills three of the four slots, so a relative is alive three times in four.
         Dim relationVerb() As String = {"is", "is", "is", "was"}
         Dim status2() As String = {"a good relationship", "a strained relationship", "barely kept in touch", "mostly lost touch", "not kept in touch", "recently had a fight", "had many fights", "many differences of opinion", "a very strong relationship", "a deep bond", "a tenuous relationship", "a troubled relationship", "deliberately lost touch", "cut off all contact", "a close relationship", "a chilled relationship", "an amicable relationship"}
-        Dim target As String = ""
         Dim family1 As String
         Dim family2 As String
 
@@ -231,7 +229,7 @@ Partial Public Class AssassinTargetGen
 
         ' A repeated relation is reworded so the two relatives read as different people: "father"
         ' becomes "step-father" and "sister" becomes "other sister".
-        If family2 = family1 Or family2 = target Then
+        If family2 = family1 Then
             If family2 = "father" Or family2 = "mother" Then
                 family2 = "step-" + family2
             Else
@@ -260,19 +258,19 @@ Partial Public Class AssassinTargetGen
 
     Private Function fullName(ByVal gender As Integer, ByVal seed As Integer) As String
         Dim rand As New Random(seed)
-        Dim target As String = ""
+        Dim personName As String = ""
 
         ' The two kinds of first name are equally likely, and each helper is seeded from rand so
         ' the name stays tied to the seed.
         If rand.Next(0, 2) = 1
-            target += genModernFirstName (gender, rand.Next)
+            personName += genModernFirstName (gender, rand.Next)
         Else
-            target += genName(gender, rand.Next)
+            personName += genName(gender, rand.Next)
         End If
 
-        target += " " + genLastName(rand.Next)
+        personName += " " + genLastName(rand.Next)
 
-        Return target
+        Return personName
     End Function
 
     Private Sub linklbl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles linklbl.Click
