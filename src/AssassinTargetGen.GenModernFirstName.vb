@@ -9,9 +9,6 @@ Partial Public Class AssassinTargetGen
     ''' </summary>
     Function genModernFirstName(ByVal gender As Integer, ByVal seed As Integer)
 
-        ' Starts empty so the &= below leaves exactly the picked name. Nothing else is ever added
-        ' to it.
-        Dim generatedName As String = ""
         ' A new generator is seeded on each call, so the pick is the first value of a fresh
         ' sequence. Calling again with the same seed repeats the pick rather than moving on. On
         ' .NET Framework a negative seed is used as its absolute value, so seed and -seed pick the
@@ -5545,8 +5542,7 @@ Partial Public Class AssassinTargetGen
         ' every entry can be reached. All names in a list are equally likely. For gender 1 the
         ' range is 0 to 1218, about 0.082% per name. For gender 0 it is 0 to 4274, about 0.023%
         ' per name.
-        generatedName &= firstNameList(gender)(rand.Next(0, firstNameList(gender).Length))
         ' The name is returned as stored in the list, with no trimming, formatting or checks.
-        Return generatedName
+        Return firstNameList(gender)(rand.Next(0, firstNameList(gender).Length))
     End Function
 End Class
