@@ -931,8 +931,8 @@ Partial Public Class AssassinTargetGen
         "goblin", _
         "drake", _
         "unicorn"}
-        ' These entries are already capitalised. ucfirst is still applied to every pick from r,
-        ' whichever list the word came from. "Knave", "Bard" and "Sailor" each appear twice.
+        ' These entries are already capitalised. ucfirst is still applied to every pick from
+        ' words, whichever list the word came from. "Knave", "Bard" and "Sailor" each appear twice.
         Dim nouns() As String = {"Wench", _
         "Blueberry", _
         "Blackberry", _
@@ -1069,12 +1069,12 @@ Partial Public Class AssassinTargetGen
         "lilac", _
         "aster", _
         "flower"}
-        ' Only the "the" form reads r. The "of" forms and the compounds never use it or the five
-        ' lists it is built from, though it is still built on every call.
-        Dim r = array_merge(animals, nouns)
-        r = array_merge(r, gems)
-        r = array_merge(r, trees)
-        r = array_merge(r, possibleColors)
+        ' Only the "the" form reads words. The "of" forms and the compounds never use it or the
+        ' five lists it is built from, though it is still built on every call.
+        Dim words = array_merge(animals, nouns)
+        words = array_merge(words, gems)
+        words = array_merge(words, trees)
+        words = array_merge(words, possibleColors)
         ' Odds of each ending: the "the" form 1/5, a generated given name as the surname 4/5 × 1/3
         ' = 4/15, and a compound 4/5 × 2/3 = 8/15. These add up to 3/15 + 4/15 + 8/15 = 1. Any
         ' single value out of 0 to 4 would give the same 1 in 5; 1 is simply the one tested.
@@ -1088,9 +1088,9 @@ Partial Public Class AssassinTargetGen
                 producedlastName += genName(rnd.Next(0, 2), rnd.Next) + " "
             End If
             producedlastName += "the "
-            ' Next(0, r.Length) returns 0 to r.Length - 1, so the index stays inside r as long as
-            ' r is not empty.
-            producedlastName += ucfirst(r(rnd.Next(0, r.Length)))
+            ' Next(0, words.Length) returns 0 to words.Length - 1, so the index stays inside words
+            ' as long as words is not empty.
+            producedlastName += ucfirst(words(rnd.Next(0, words.Length)))
         Else
             ' Among the results without "the", 1 in 3 start with "of ". This draw is separate from
             ' the ending chosen below, so "of " can come before either a generated name or a
